@@ -1,0 +1,208 @@
+Imports System.IO
+Imports System.Net
+Imports System.Text
+Imports System.Threading
+
+Public Class Form1
+
+    ''' <summary>
+    ''' Set by Doit: "ed1" when the keywords tag comes first among content-first meta tags, "ed2"
+    ''' when the description tag does, empty to fall back to name-first lookup.
+    ''' </summary>
+    Private used As String
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+        Application.EnableVisualStyles()
+    End Sub
+
+    Private Th As Thread
+
+#Region "MAIN CODE"
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        TxtUrl.Focus()
+
+    End Sub
+    Private Sub CALLTHREAD()
+        PictureBox1.Visible = True
+        Th = New Thread(New ThreadStart(AddressOf Doit))
+        ' A background thread does not keep the process alive once the form is gone.
+        Th.IsBackground = True
+        Th.Start()
+        Button1.Text = "Stop"
+        Label2.Visible = True
+        Label2.Text = "Processing Request...."
+    End Sub
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        FIRST()
+    End Sub
+    Private Sub FIRST()
+        On Error Resume Next
+        ' The caption records whether a check is running: "Stop" means one is.
+        If Button1.Text = "Stop" Then
+            PictureBox1.Visible = False
+            lblTitle.Text = ""
+            txtKeys.Text = ""
+            txtDes.Text = ""
+            Button1.Text = "Start"
+            Label2.Visible = False
+            Th.Suspend()
+            Th.Abort()
+            TxtUrl.Focus()
+            Exit Sub
+        End If
+        If TxtUrl.Text.Trim = "" Then
+            Dim f As New FrmUrl("Please enter the URL")
+            f.Location = New Point(Me.Left + 200, Me.Top + 200)
+            f.ShowDialog()
+            TxtUrl.Focus()
+            TxtUrl.SelectionStart = 0
+
+            Exit Sub
+        End If
+        lblTitle.Text = ""
+        txtKeys.Text = ""
+        txtDes.Text = ""
+        CALLTHREAD()
+    End Sub
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim aa As MsgBoxResult
+        aa = MessageBox.Show("Are U Sure to Exit?", "Prisalix Technology", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning)
+        If aa = MsgBoxResult.Yes Then End
+    End Sub
+    Private Sub Doit()
+        Dim Html As String
+        Dim sr As StreamReader
+        Dim uri As New Uri("http://" + Trim(TxtUrl.Text))
+        Try
+            Dim req As WebRequest = WebRequest.Create(uri)
+            Dim result As WebResponse = req.GetResponse
+            ' Decoded as ASCII, so non-ASCII characters come out as "?".
+            sr = New StreamReader(result.GetResponseStream, System.Text.Encoding.ASCII)
+            Html = sr.ReadToEnd.ToString
+            sr.Close()
+        Catch f As WebException
+            If f.Status.ToString = "NameResolutionFailure" Then
+                Button1.Text = "Start"
+                Label2.Visible = False
+                PictureBox1.Visible = False
+                Dim xx As New FrmUrl("Invalid URL or Connection Failed")
+                xx.Location = New Point(Me.Left + 200, Me.Top + 200)
+                xx.ShowDialog()
+                Th.Abort()
+                Exit Sub
+            End If
+            Label2.Text = ""
+            Exit Sub
+        End Try
+        Dim Started As Integer = 0, Ended As Integer = 0, i As Integer = 0, j As Integer = 0
+        Dim myString1 As String, myString2 As String
+        ' IndexOf is case-sensitive here, so "<TITLE>" is not found.
+        Started = Html.IndexOf("<title>")
+        If Started <> -1 Then
+            Ended = Html.IndexOf("</title>", Started)
+            If Ended <> -1 Then
+                ' 7 is the length of "<title>". For "<title>Home</title>" at 0, Ended is 11 and
+                ' the length is 11 - 7 = 4, giving "Home".
+                myString1 = Html.Substring(Started + 7, (Ended - (Started + 7)))
+                lblTitle.Text = myString1
+            End If
+        End If
+        Started = Html.IndexOf("<META name=" + Chr(34) + "keywords" + Chr(34))
+        If Started = -1 Then
+            Started = Html.IndexOf("<meta content=" + Chr(34))
+            If Started = -1 Then
+                used = ""
+            Else
+                i = Html.IndexOf("name=" + Chr(34) + "Keywords" + Chr(34) + ">", Started)
+                j = Html.IndexOf("name=" + Chr(34) + "Description" + Chr(34) + ">", Started)
+                ' Whichever name comes first after the first content-first tag is read now; the
+                ' other is read in the used check below.
+                If i < j Then
+                    used = "ed1"
+                    Ended = i
+                    ' Expects <meta content="VALUE" name="...">: 15 skips <meta content=" and the
+                    ' extra 2 drop the quote and space before name=.
+                    myString2 = Html.Substring(Started + 15, (Ended - (Started + 17)))
+                    txtKeys.Text = myString2
+                Else
+                    Dim myString3 As String
+                    Ended = j
+                    used = "ed2"
+                    myString3 = Html.Substring(Started + 15, (Ended - (Started + 17)))
+                    txtDes.Text = myString3
+                End If
+            End If
+        Else
+            used = ""
+            Ended = Html.IndexOf(">", Started)
+            ' 31 is the length of <META name="keywords" content=" ; subtracting 32 also drops the
+            ' closing quote before ">", so the tag must have one space and nothing after content.
+            myString2 = Html.Substring(Started + 31, (Ended - (Started + 32)))
+            txtKeys.Text = myString2
+        End If
+        ' The second value comes from the next content-first tag after the first name, so the two
+        ' tags must follow each other.
+        If used = "ed1" Then
+            Ended = j
+            Started = Html.IndexOf("<meta content=" + Chr(34), i)
+            Dim myString3 As String
+            myString3 = Html.Substring(Started + 15, (Ended - (Started + 17)))
+            txtDes.Text = myString3
+        ElseIf used = "ed2" Then
+            Ended = i
+            Started = Html.IndexOf("<meta content=" + Chr(34), j)
+            myString2 = Html.Substring(Started + 15, (Ended - (Started + 17)))
+            txtKeys.Text = myString2
+        Else
+            Started = Html.IndexOf("<META name=" + Chr(34) + "description" + Chr(34))
+            If Started <> -1 Then
+                Ended = Html.IndexOf(">", Started)
+                Dim myString3 As String
+                ' 34 is the length of <META name="description" content=" ; one more is dropped for
+                ' the closing quote.
+                myString3 = Html.Substring(Started + 34, (Ended - (Started + 35)))
+                txtDes.Text = myString3
+            End If
+        End If
+        Label2.Text = "Done."
+        PictureBox1.Visible = False
+        Button1.Text = "Start"
+        If lblTitle.Text.Trim = "" Then lblTitle.Text = "No Title Found on the Page!"
+        If txtKeys.Text.Trim = "" Then txtKeys.Text = "No KeyWords Found on the Page!"
+        If txtDes.Text = "" Then txtDes.Text = "No Description Found On the Page!"
+    End Sub
+    Private Sub TxtUrl_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtUrl.KeyDown
+        ' 13 is the Enter key.
+        If e.KeyValue = 13 Then
+            FIRST()
+        End If
+    End Sub
+
+#End Region
+
+    Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        ' Every close request is cancelled and Form2 is shown modally instead.
+        e.Cancel = True
+        Dim f As New Form2
+        f.Location = New Point(Me.Left + 200, Me.Top + 200)
+        f.ShowDialog()
+    End Sub
+
+    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
+        Dim x As New about
+        x.Location = New Point(Me.Left + 135, Me.Top + 70)
+        x.ShowDialog()
+    End Sub
+    Private Sub TxtUrl_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtUrl.TextChanged
+
+    End Sub
+
+
+End Class
