@@ -1,0 +1,186 @@
+' Each test drives Form1 as a user does, against a page served on 127.0.0.1.
+Public Class JobTests
+
+    ' Serves html on a free 127.0.0.1 port after delay ms and returns the address without "http://".
+    Private Shared Function Serve(ByVal html As String, Optional ByVal delay As Integer = 0) As String
+        Dim probe As New TcpListener(IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
+        probe.Stop()
+        Dim listener As New HttpListener
+        listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
+        listener.Start()
+        Dim t As New Thread(Sub()
+                                Do
+                                    Dim ctx As HttpListenerContext = listener.GetContext()
+                                    Thread.Sleep(delay)
+                                    Try
+                                        Dim body As Byte() = Encoding.ASCII.GetBytes(html)
+                                        ctx.Response.OutputStream.Write(body, 0, body.Length)
+                                        ctx.Response.Close()
+                                    Catch
+                                    End Try
+                                Loop
+                            End Sub)
+        t.IsBackground = True
+        t.Start()
+        Return "127.0.0.1:" & port & "/"
+    End Function
+
+    Private Shared Function Find(ByVal f As Form, ByVal name As String) As Control
+        Return f.Controls.Find(name, True)(0)
+    End Function
+
+    Private Shared Function Open() As webpagetitle.Form1
+        Dim f As New webpagetitle.Form1
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ' Pumps messages until done holds, for at most ten seconds.
+    Private Shared Sub WaitFor(ByVal done As Func(Of Boolean))
+        Dim limit As Date = Now.AddSeconds(10)
+        While Not done() AndAlso Now < limit
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+        Assert.True(done())
+    End Sub
+
+    ' Once a form called formName opens, keeps the text of its Label1 and clicks its button.
+    Private Shared Function Answer(ByVal formName As String, ByVal button As String) As Func(Of String)
+        Dim seen As String = Nothing
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each d As Form In Application.OpenForms
+                                   If d.Name = formName AndAlso d.Visible Then
+                                       t.Stop()
+                                       seen = Find(d, "Label1").Text
+                                       Dim b As Button = Find(d, button)
+                                       d.BeginInvoke(New MethodInvoker(AddressOf b.PerformClick))
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Return Function() seen
+    End Function
+
+    Private Shared Sub Check(ByVal f As Form, ByVal url As String, ByVal withEnter As Boolean)
+        Find(f, "TxtUrl").Text = url
+        If withEnter Then
+            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                .Invoke(Find(f, "TxtUrl"), New Object() {New KeyEventArgs(Keys.Enter)})
+        Else
+            CType(Find(f, "Button1"), Button).PerformClick()
+        End If
+        WaitFor(Function() Find(f, "Label2").Text = "Done.")
+    End Sub
+
+    <Fact>
+    Public Sub StartOpensTheMainWindow()
+        Dim f As webpagetitle.Form1 = Open()
+        Assert.Equal("Meta Tags Checker - Developed By Prisalix Technology", f.Text)
+        Assert.True(Find(f, "TxtUrl").Focused)
+        Assert.Equal("Enter URL", Find(f, "Label1").Text)
+        Assert.Equal("http://", Find(f, "Label3").Text)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub NameFirstTagsAreShown()
+        Dim f As webpagetitle.Form1 = Open()
+        Check(f, Serve("<html><head><title>Home</title>" &
+            "<META name=""keywords"" content=""red, blue"">" &
+            "<META name=""description"" content=""A test page""></head></html>"), False)
+        Assert.Equal("Home", Find(f, "lblTitle").Text)
+        Assert.Equal("red, blue", Find(f, "txtKeys").Text)
+        Assert.Equal("A test page", Find(f, "txtDes").Text)
+        Assert.Equal("Start", Find(f, "Button1").Text)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ContentFirstTagsAreShownInEitherOrder()
+        Dim f As webpagetitle.Form1 = Open()
+        Check(f, Serve("<title>T</title><meta content=""k1, k2"" name=""Keywords"">" &
+            "<meta content=""About k"" name=""Description"">"), True)
+        Assert.Equal("k1, k2", Find(f, "txtKeys").Text)
+        Assert.Equal("About k", Find(f, "txtDes").Text)
+        Check(f, Serve("<title>T</title><meta content=""About d"" name=""Description"">" &
+            "<meta content=""d1"" name=""Keywords"">"), True)
+        Assert.Equal("d1", Find(f, "txtKeys").Text)
+        Assert.Equal("About d", Find(f, "txtDes").Text)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub PageWithoutTagsSaysSo()
+        Dim f As webpagetitle.Form1 = Open()
+        Check(f, Serve("<html><body>plain</body></html>"), False)
+        Assert.Equal("No Title Found on the Page!", Find(f, "lblTitle").Text)
+        Assert.Equal("No KeyWords Found on the Page!", Find(f, "txtKeys").Text)
+        Assert.Equal("No Description Found On the Page!", Find(f, "txtDes").Text)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub EmptyUrlAsksForOne()
+        Dim f As webpagetitle.Form1 = Open()
+        Dim seen As Func(Of String) = Answer("FrmUrl", "Button1")
+        CType(Find(f, "Button1"), Button).PerformClick()
+        Assert.Equal("Please enter the URL", seen())
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub UnknownHostIsReported()
+        Dim f As webpagetitle.Form1 = Open()
+        Dim seen As Func(Of String) = Answer("FrmUrl", "Button1")
+        Find(f, "TxtUrl").Text = "nosuchhost.invalid"
+        CType(Find(f, "Button1"), Button).PerformClick()
+        WaitFor(Function() seen() IsNot Nothing)
+        Assert.Equal("Invalid URL or Connection Failed", seen())
+        Assert.Equal("Start", Find(f, "Button1").Text)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub StopEndsARunningCheck()
+        Dim f As webpagetitle.Form1 = Open()
+        Find(f, "TxtUrl").Text = Serve("<title>Late</title>", 1000)
+        CType(Find(f, "Button1"), Button).PerformClick()
+        Assert.Equal("Stop", Find(f, "Button1").Text)
+        CType(Find(f, "Button1"), Button).PerformClick()
+        Assert.Equal("Start", Find(f, "Button1").Text)
+        Assert.False(Find(f, "Label2").Visible)
+        ' The stopped check ends once the slow page arrives, and leaves the boxes empty.
+        Dim th As Thread = GetType(webpagetitle.Form1).GetField("Th", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+        Assert.True(th.Join(10000))
+        Application.DoEvents()
+        Assert.Equal("", Find(f, "lblTitle").Text & Find(f, "txtKeys").Text & Find(f, "txtDes").Text)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub AboutUsShowsTheProgram()
+        Dim f As webpagetitle.Form1 = Open()
+        Dim seen As Func(Of String) = Answer("about", "Button1")
+        f.Menu.MenuItems(0).PerformClick()
+        Assert.Equal("Meta Tags Checker", seen())
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ClosingAsksAndNoKeepsTheWindow()
+        Dim f As webpagetitle.Form1 = Open()
+        Dim seen As Func(Of String) = Answer("Form2", "Button2")
+        f.Close()
+        Assert.Equal("Are U Sure to Exit?", seen())
+        Assert.False(f.IsDisposed)
+        Assert.True(f.Visible)
+        f.Dispose()
+    End Sub
+
+End Class
