@@ -48,7 +48,7 @@ Public Class JobTests
         Assert.True(done())
     End Sub
 
-    ' Once a form called formName opens, keeps the text of its Label1 and clicks its button.
+    ' Once a form called formName opens, keeps the text of its Label1 and its place, and clicks its button.
     Private Shared Function Answer(ByVal formName As String, ByVal button As String) As Func(Of String)
         Dim seen As String = Nothing
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
@@ -56,7 +56,7 @@ Public Class JobTests
                                For Each d As Form In Application.OpenForms
                                    If d.Name = formName AndAlso d.Visible Then
                                        t.Stop()
-                                       seen = Find(d, "Label1").Text
+                                       seen = Find(d, "Label1").Text & " at " & d.Location.ToString()
                                        Dim b As Button = Find(d, button)
                                        d.BeginInvoke(New MethodInvoker(AddressOf b.PerformClick))
                                        Exit For
@@ -130,7 +130,7 @@ Public Class JobTests
         Dim f As webpagetitle.Form1 = Open()
         Dim seen As Func(Of String) = Answer("FrmUrl", "Button1")
         CType(Find(f, "Button1"), Button).PerformClick()
-        Assert.Equal("Please enter the URL", seen())
+        Assert.Equal("Please enter the URL at " & New Point(f.Left + 200, f.Top + 200).ToString(), seen())
         f.Dispose()
     End Sub
 
@@ -141,7 +141,7 @@ Public Class JobTests
         Find(f, "TxtUrl").Text = "nosuchhost.invalid"
         CType(Find(f, "Button1"), Button).PerformClick()
         WaitFor(Function() seen() IsNot Nothing)
-        Assert.Equal("Invalid URL or Connection Failed", seen())
+        Assert.Equal("Invalid URL or Connection Failed at " & New Point(f.Left + 200, f.Top + 200).ToString(), seen())
         Assert.Equal("Start", Find(f, "Button1").Text)
         f.Dispose()
     End Sub
@@ -168,7 +168,7 @@ Public Class JobTests
         Dim f As webpagetitle.Form1 = Open()
         Dim seen As Func(Of String) = Answer("about", "Button1")
         f.Menu.MenuItems(0).PerformClick()
-        Assert.Equal("Meta Tags Checker", seen())
+        Assert.Equal("Meta Tags Checker at " & New Point(f.Left + 135, f.Top + 70).ToString(), seen())
         f.Dispose()
     End Sub
 
@@ -177,7 +177,7 @@ Public Class JobTests
         Dim f As webpagetitle.Form1 = Open()
         Dim seen As Func(Of String) = Answer("Form2", "Button2")
         f.Close()
-        Assert.Equal("Are U Sure to Exit?", seen())
+        Assert.Equal("Are U Sure to Exit? at " & New Point(f.Left + 200, f.Top + 200).ToString(), seen())
         Assert.False(f.IsDisposed)
         Assert.True(f.Visible)
         f.Dispose()
