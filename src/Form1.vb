@@ -34,10 +34,11 @@ Public Class Form1
         Th = New Thread(New ThreadStart(AddressOf Doit))
         ' A background thread does not keep the process alive once the form is gone.
         Th.IsBackground = True
-        Th.Start()
         Button1.Text = "Stop"
         Label2.Visible = True
         Label2.Text = "Processing Request...."
+        ' Started last, so a quick failure's "Start" is not overwritten by the lines above.
+        Th.Start()
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         FIRST()
@@ -101,6 +102,10 @@ Public Class Form1
             Label2.Text = ""
             Exit Sub
         End Try
+        ' The controls belong to the form's thread, so the page is read and shown there.
+        Me.Invoke(New Action(Of String)(AddressOf ShowTags), Html)
+    End Sub
+    Private Sub ShowTags(ByVal Html As String)
         Dim Started As Integer = 0, Ended As Integer = 0, i As Integer = 0, j As Integer = 0
         Dim myString1 As String, myString2 As String
         ' IndexOf is case-sensitive here, so "<TITLE>" is not found.
