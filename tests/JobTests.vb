@@ -1,8 +1,9 @@
 ' Each test drives Form1 as a user does, against a page served on 127.0.0.1.
 Public Class JobTests
 
-    ' Serves html on a free 127.0.0.1 port after delay ms and returns the address without "http://".
-    Private Shared Function Serve(ByVal html As String, Optional ByVal delay As Integer = 0) As String
+    ' Answers one request on a free 127.0.0.1 port with html, after delay ms, and returns the address without "http://".
+    ' asked, when given, is set once the request has arrived.
+    Private Shared Function Serve(ByVal html As String, Optional ByVal delay As Integer = 0, Optional ByVal asked As EventWaitHandle = Nothing) As String
         Dim probe As New TcpListener(IPAddress.Loopback, 0)
         probe.Start()
         Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
@@ -11,16 +12,15 @@ Public Class JobTests
         listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
         listener.Start()
         Dim t As New Thread(Sub()
-                                Do
-                                    Dim ctx As HttpListenerContext = listener.GetContext()
-                                    Thread.Sleep(delay)
-                                    Try
-                                        Dim body As Byte() = Encoding.ASCII.GetBytes(html)
-                                        ctx.Response.OutputStream.Write(body, 0, body.Length)
-                                        ctx.Response.Close()
-                                    Catch
-                                    End Try
-                                Loop
+                                Dim ctx As HttpListenerContext = listener.GetContext()
+                                If asked IsNot Nothing Then asked.Set()
+                                Thread.Sleep(delay)
+                                Try
+                                    Dim body As Byte() = Encoding.ASCII.GetBytes(html)
+                                    ctx.Response.OutputStream.Write(body, 0, body.Length)
+                                    ctx.Response.Close()
+                                Catch
+                                End Try
                             End Sub)
         t.IsBackground = True
         t.Start()
@@ -36,6 +36,11 @@ Public Class JobTests
         f.Show()
         Application.DoEvents()
         Return f
+    End Function
+
+    ' The thread that runs Form1's current check.
+    Private Shared Function Worker(ByVal f As Form) As Thread
+        Return GetType(webpagetitle.Form1).GetField("Th", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
     End Function
 
     ' Pumps messages until done holds, for at most ten seconds.
@@ -75,7 +80,9 @@ Public Class JobTests
         Else
             CType(Find(f, "Button1"), Button).PerformClick()
         End If
-        WaitFor(Function() Find(f, "Label2").Text = "Done.")
+        ' The check is over when its thread ends: "Done." is written before its last lines.
+        WaitFor(Function() Not Worker(f).IsAlive)
+        Assert.Equal("Done.", Find(f, "Label2").Text)
     End Sub
 
     <Fact>
@@ -149,15 +156,17 @@ Public Class JobTests
     <Fact>
     Public Sub StopEndsARunningCheck()
         Dim f As webpagetitle.Form1 = Open()
-        Find(f, "TxtUrl").Text = Serve("<title>Late</title>", 1000)
+        Dim asked As New ManualResetEvent(False)
+        Find(f, "TxtUrl").Text = Serve("<title>Late</title>", 1000, asked)
         CType(Find(f, "Button1"), Button).PerformClick()
         Assert.Equal("Stop", Find(f, "Button1").Text)
+        ' Stopped while the page is loading.
+        Assert.True(asked.WaitOne(10000))
         CType(Find(f, "Button1"), Button).PerformClick()
         Assert.Equal("Start", Find(f, "Button1").Text)
         Assert.False(Find(f, "Label2").Visible)
         ' The stopped check ends once the slow page arrives, and leaves the boxes empty.
-        Dim th As Thread = GetType(webpagetitle.Form1).GetField("Th", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
-        Assert.True(th.Join(10000))
+        Assert.True(Worker(f).Join(10000))
         Application.DoEvents()
         Assert.Equal("", Find(f, "lblTitle").Text & Find(f, "txtKeys").Text & Find(f, "txtDes").Text)
         f.Dispose()
