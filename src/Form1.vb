@@ -53,7 +53,6 @@ Public Class Form1
             txtDes.Text = ""
             Button1.Text = "Start"
             Label2.Visible = False
-            Th.Suspend()
             Th.Abort()
             TxtUrl.Focus()
             Exit Sub
@@ -79,28 +78,38 @@ Public Class Form1
     End Sub
     Private Sub Doit()
         Dim Html As String
-        Dim sr As StreamReader
-        Dim uri As New Uri("http://" + Trim(TxtUrl.Text))
+        Dim sr As StreamReader = Nothing
         Try
+            ' The text box belongs to the form's thread, so it is read there.
+            Dim uri As New Uri("http://" + Trim(Me.Invoke(New Func(Of String)(Function() TxtUrl.Text))))
             Dim req As WebRequest = WebRequest.Create(uri)
             Dim result As WebResponse = req.GetResponse
-            ' Decoded as ASCII, so non-ASCII characters come out as "?".
-            sr = New StreamReader(result.GetResponseStream, System.Text.Encoding.ASCII)
+            sr = New StreamReader(result.GetResponseStream, System.Text.Encoding.UTF8)
             Html = sr.ReadToEnd.ToString
             sr.Close()
-        Catch f As WebException
-            If f.Status.ToString = "NameResolutionFailure" Then
-                Button1.Text = "Start"
-                Label2.Visible = False
-                PictureBox1.Visible = False
-                Dim xx As New FrmUrl("Invalid URL or Connection Failed")
-                xx.Location = New Point(Me.Left + 200, Me.Top + 200)
-                xx.ShowDialog()
+        Catch f As Exception When TypeOf f Is WebException Or TypeOf f Is UriFormatException
+            ' An address that cannot be read, such as one with a space, is reported as a host that is not found.
+            If TypeOf f Is UriFormatException OrElse CType(f, WebException).Status.ToString = "NameResolutionFailure" Then
+                Me.Invoke(New MethodInvoker(Sub()
+                                                Button1.Text = "Start"
+                                                Label2.Visible = False
+                                                PictureBox1.Visible = False
+                                                Dim xx As New FrmUrl("Invalid URL or Connection Failed")
+                                                xx.Location = New Point(Me.Left + 200, Me.Top + 200)
+                                                xx.ShowDialog()
+                                            End Sub))
                 Th.Abort()
                 Exit Sub
             End If
-            Label2.Text = ""
+            ' Any other failure, such as an error status or a timeout, ends the check and says so.
+            Me.Invoke(New MethodInvoker(Sub()
+                                            Label2.Text = "Request Failed."
+                                            PictureBox1.Visible = False
+                                            Button1.Text = "Start"
+                                        End Sub))
             Exit Sub
+        Finally
+            If sr IsNot Nothing Then sr.Close()
         End Try
         ' The controls belong to the form's thread, so the page is read and shown there.
         Me.Invoke(New Action(Of String)(AddressOf ShowTags), Html)
@@ -108,10 +117,9 @@ Public Class Form1
     Private Sub ShowTags(ByVal Html As String)
         Dim Started As Integer = 0, Ended As Integer = 0, i As Integer = 0, j As Integer = 0
         Dim myString1 As String, myString2 As String
-        ' IndexOf is case-sensitive here, so "<TITLE>" is not found.
-        Started = Html.IndexOf("<title>")
+        Started = Html.IndexOf("<title>", StringComparison.OrdinalIgnoreCase)
         If Started <> -1 Then
-            Ended = Html.IndexOf("</title>", Started)
+            Ended = Html.IndexOf("</title>", Started, StringComparison.OrdinalIgnoreCase)
             If Ended <> -1 Then
                 ' 7 is the length of "<title>". For "<title>Home</title>" at 0, Ended is 11 and
                 ' the length is 11 - 7 = 4, giving "Home".
@@ -119,29 +127,31 @@ Public Class Form1
                 lblTitle.Text = myString1
             End If
         End If
-        Started = Html.IndexOf("<META name=" + Chr(34) + "keywords" + Chr(34))
+        Started = Html.IndexOf("<META name=" + Chr(34) + "keywords" + Chr(34), StringComparison.OrdinalIgnoreCase)
         If Started = -1 Then
-            Started = Html.IndexOf("<meta content=" + Chr(34))
+            Started = Html.IndexOf("<meta content=" + Chr(34), StringComparison.OrdinalIgnoreCase)
             If Started = -1 Then
                 used = ""
             Else
-                i = Html.IndexOf("name=" + Chr(34) + "Keywords" + Chr(34) + ">", Started)
-                j = Html.IndexOf("name=" + Chr(34) + "Description" + Chr(34) + ">", Started)
+                i = Html.IndexOf("name=" + Chr(34) + "Keywords" + Chr(34) + ">", Started, StringComparison.OrdinalIgnoreCase)
+                j = Html.IndexOf("name=" + Chr(34) + "Description" + Chr(34) + ">", Started, StringComparison.OrdinalIgnoreCase)
                 ' Whichever name comes first after the first content-first tag is read now; the
-                ' other is read in the used check below.
-                If i < j Then
+                ' other, where the page has it, is read in the used check below.
+                If i <> -1 And (i < j Or j = -1) Then
                     used = "ed1"
                     Ended = i
                     ' Expects <meta content="VALUE" name="...">: 15 skips <meta content=" and the
                     ' extra 2 drop the quote and space before name=.
                     myString2 = Html.Substring(Started + 15, (Ended - (Started + 17)))
                     txtKeys.Text = myString2
-                Else
+                ElseIf j <> -1 Then
                     Dim myString3 As String
                     Ended = j
                     used = "ed2"
                     myString3 = Html.Substring(Started + 15, (Ended - (Started + 17)))
                     txtDes.Text = myString3
+                Else
+                    used = ""
                 End If
             End If
         Else
@@ -154,19 +164,19 @@ Public Class Form1
         End If
         ' The second value comes from the next content-first tag after the first name, so the two
         ' tags must follow each other.
-        If used = "ed1" Then
+        If used = "ed1" And j <> -1 Then
             Ended = j
-            Started = Html.IndexOf("<meta content=" + Chr(34), i)
+            Started = Html.IndexOf("<meta content=" + Chr(34), i, StringComparison.OrdinalIgnoreCase)
             Dim myString3 As String
             myString3 = Html.Substring(Started + 15, (Ended - (Started + 17)))
             txtDes.Text = myString3
-        ElseIf used = "ed2" Then
+        ElseIf used = "ed2" And i <> -1 Then
             Ended = i
-            Started = Html.IndexOf("<meta content=" + Chr(34), j)
+            Started = Html.IndexOf("<meta content=" + Chr(34), j, StringComparison.OrdinalIgnoreCase)
             myString2 = Html.Substring(Started + 15, (Ended - (Started + 17)))
             txtKeys.Text = myString2
         Else
-            Started = Html.IndexOf("<META name=" + Chr(34) + "description" + Chr(34))
+            Started = Html.IndexOf("<META name=" + Chr(34) + "description" + Chr(34), StringComparison.OrdinalIgnoreCase)
             If Started <> -1 Then
                 Ended = Html.IndexOf(">", Started)
                 Dim myString3 As String

@@ -54,6 +54,7 @@ Public Class JobTests
     End Sub
 
     ' Once a form called formName opens, keeps the text of its Label1 and its place, and clicks its button.
+    ' A form that belongs to another thread than the tests' own is marked so.
     Private Shared Function Answer(ByVal formName As String, ByVal button As String) As Func(Of String)
         Dim seen As String = Nothing
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
@@ -61,7 +62,7 @@ Public Class JobTests
                                For Each d As Form In Application.OpenForms
                                    If d.Name = formName AndAlso d.Visible Then
                                        t.Stop()
-                                       seen = Find(d, "Label1").Text & " at " & d.Location.ToString()
+                                       seen = Find(d, "Label1").Text & " at " & d.Location.ToString() & If(d.InvokeRequired, " off the form's thread", "")
                                        Dim b As Button = Find(d, button)
                                        d.BeginInvoke(New MethodInvoker(AddressOf b.PerformClick))
                                        Exit For
@@ -105,6 +106,10 @@ Public Class JobTests
         Assert.Equal("red, blue", Find(f, "txtKeys").Text)
         Assert.Equal("A test page", Find(f, "txtDes").Text)
         Assert.Equal("Start", Find(f, "Button1").Text)
+        Check(f, Serve("<title>Low</title><meta name=""keywords"" content=""k"">" &
+            "<meta name=""description"" content=""d"">"), False)
+        Assert.Equal("k", Find(f, "txtKeys").Text)
+        Assert.Equal("d", Find(f, "txtDes").Text)
         f.Dispose()
     End Sub
 
@@ -119,6 +124,13 @@ Public Class JobTests
             "<meta content=""d1"" name=""Keywords"">"), True)
         Assert.Equal("d1", Find(f, "txtKeys").Text)
         Assert.Equal("About d", Find(f, "txtDes").Text)
+        ' Pages with only one of the two tags, or with another content-first tag.
+        Check(f, Serve("<meta content=""Only d"" name=""Description"">"), True)
+        Assert.Equal("No KeyWords Found on the Page!" & "Only d", Find(f, "txtKeys").Text & Find(f, "txtDes").Text)
+        Check(f, Serve("<meta content=""Only k"" name=""Keywords"">"), True)
+        Assert.Equal("Only k" & "No Description Found On the Page!", Find(f, "txtKeys").Text & Find(f, "txtDes").Text)
+        Check(f, Serve("<meta content=""text/html"" http-equiv=""Content-Type""><META name=""description"" content=""e"">"), True)
+        Assert.Equal("e", Find(f, "txtDes").Text)
         f.Dispose()
     End Sub
 
@@ -142,14 +154,24 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub UnknownHostIsReported()
+    Public Sub FailuresAreReported()
         Dim f As webpagetitle.Form1 = Open()
-        Dim seen As Func(Of String) = Answer("FrmUrl", "Button1")
-        Find(f, "TxtUrl").Text = "nosuchhost.invalid"
+        For Each url As String In {"nosuchhost.invalid", "no such host"}
+            Dim seen As Func(Of String) = Answer("FrmUrl", "Button1")
+            Find(f, "TxtUrl").Text = url
+            CType(Find(f, "Button1"), Button).PerformClick()
+            WaitFor(Function() seen() IsNot Nothing)
+            Assert.Equal("Invalid URL or Connection Failed at " & New Point(f.Left + 200, f.Top + 200).ToString(), seen())
+            WaitFor(Function() Not Worker(f).IsAlive)
+            Assert.Equal("Start", Find(f, "Button1").Text)
+        Next
+        ' A refused connection ends the check and says so.
+        Find(f, "TxtUrl").Text = "127.0.0.1:1/"
         CType(Find(f, "Button1"), Button).PerformClick()
-        WaitFor(Function() seen() IsNot Nothing)
-        Assert.Equal("Invalid URL or Connection Failed at " & New Point(f.Left + 200, f.Top + 200).ToString(), seen())
+        WaitFor(Function() Not Worker(f).IsAlive)
         Assert.Equal("Start", Find(f, "Button1").Text)
+        Assert.False(Find(f, "PictureBox1").Visible)
+        Assert.Equal("Request Failed.", Find(f, "Label2").Text)
         f.Dispose()
     End Sub
 
@@ -157,17 +179,16 @@ Public Class JobTests
     Public Sub StopEndsARunningCheck()
         Dim f As webpagetitle.Form1 = Open()
         Dim asked As New ManualResetEvent(False)
-        Find(f, "TxtUrl").Text = Serve("<title>Late</title>", 1000, asked)
+        Find(f, "TxtUrl").Text = Serve("<title>Late</title>", 30000, asked)
         CType(Find(f, "Button1"), Button).PerformClick()
         Assert.Equal("Stop", Find(f, "Button1").Text)
         ' Stopped while the page is loading.
-        Assert.True(asked.WaitOne(10000))
+        WaitFor(Function() asked.WaitOne(0))
         CType(Find(f, "Button1"), Button).PerformClick()
         Assert.Equal("Start", Find(f, "Button1").Text)
         Assert.False(Find(f, "Label2").Visible)
-        ' The stopped check ends once the slow page arrives, and leaves the boxes empty.
-        Assert.True(Worker(f).Join(10000))
-        Application.DoEvents()
+        ' The stopped check ends at once, long before the slow page arrives, and leaves the boxes empty.
+        WaitFor(Function() Not Worker(f).IsAlive)
         Assert.Equal("", Find(f, "lblTitle").Text & Find(f, "txtKeys").Text & Find(f, "txtDes").Text)
         f.Dispose()
     End Sub
