@@ -29,9 +29,9 @@ Public Class Form1
         TxtUrl.Focus()
 
     End Sub
-    Private Sub CALLTHREAD()
+    Private Sub StartCheck()
         PictureBox1.Visible = True
-        Th = New Thread(New ThreadStart(AddressOf Doit))
+        Th = New Thread(New ThreadStart(AddressOf CheckPage))
         ' A background thread does not keep the process alive once the form is gone.
         Th.IsBackground = True
         Button1.Text = "Stop"
@@ -41,9 +41,9 @@ Public Class Form1
         Th.Start()
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        FIRST()
+        StartOrStop()
     End Sub
-    Private Sub FIRST()
+    Private Sub StartOrStop()
         On Error Resume Next
         ' The caption records whether a check is running: "Stop" means one is.
         If Button1.Text = "Stop" Then
@@ -69,14 +69,14 @@ Public Class Form1
         lblTitle.Text = ""
         txtKeys.Text = ""
         txtDes.Text = ""
-        CALLTHREAD()
+        StartCheck()
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim aa As MsgBoxResult
         aa = MessageBox.Show("Are U Sure to Exit?", "Prisalix Technology", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning)
         If aa = MsgBoxResult.Yes Then End
     End Sub
-    Private Sub Doit()
+    Private Sub CheckPage()
         Dim Html As String
         Dim sr As StreamReader = Nothing
         Try
@@ -196,7 +196,7 @@ Public Class Form1
     Private Sub TxtUrl_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtUrl.KeyDown
         ' 13 is the Enter key.
         If e.KeyValue = 13 Then
-            FIRST()
+            StartOrStop()
         End If
     End Sub
 
