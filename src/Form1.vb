@@ -6,10 +6,10 @@ Imports System.Threading
 Public Class Form1
 
     ''' <summary>
-    ''' Set by Doit: "ed1" when the keywords tag comes first among content-first meta tags, "ed2"
+    ''' Set by ShowTags: "ed1" when the keywords tag comes first among content-first meta tags, "ed2"
     ''' when the description tag does, empty to fall back to name-first lookup.
     ''' </summary>
-    Private used As String
+    Private firstContentName As String
 
     Public Sub New()
         MyBase.New()
@@ -131,14 +131,14 @@ Public Class Form1
         If Started = -1 Then
             Started = Html.IndexOf("<meta content=" + Chr(34), StringComparison.OrdinalIgnoreCase)
             If Started = -1 Then
-                used = ""
+                firstContentName = ""
             Else
                 i = Html.IndexOf("name=" + Chr(34) + "Keywords" + Chr(34) + ">", Started, StringComparison.OrdinalIgnoreCase)
                 j = Html.IndexOf("name=" + Chr(34) + "Description" + Chr(34) + ">", Started, StringComparison.OrdinalIgnoreCase)
                 ' Whichever name comes first after the first content-first tag is read now; the
-                ' other, where the page has it, is read in the used check below.
+                ' other, where the page has it, is read in the firstContentName check below.
                 If i <> -1 And (i < j Or j = -1) Then
-                    used = "ed1"
+                    firstContentName = "ed1"
                     Ended = i
                     ' Expects <meta content="VALUE" name="...">: 15 skips <meta content=" and the
                     ' extra 2 drop the quote and space before name=.
@@ -147,15 +147,15 @@ Public Class Form1
                 ElseIf j <> -1 Then
                     Dim myString3 As String
                     Ended = j
-                    used = "ed2"
+                    firstContentName = "ed2"
                     myString3 = Html.Substring(Started + 15, (Ended - (Started + 17)))
                     txtDes.Text = myString3
                 Else
-                    used = ""
+                    firstContentName = ""
                 End If
             End If
         Else
-            used = ""
+            firstContentName = ""
             Ended = Html.IndexOf(">", Started)
             ' 31 is the length of <META name="keywords" content=" ; subtracting 32 also drops the
             ' closing quote before ">", so the tag must have one space and nothing after content.
@@ -164,13 +164,13 @@ Public Class Form1
         End If
         ' The second value comes from the next content-first tag after the first name, so the two
         ' tags must follow each other.
-        If used = "ed1" And j <> -1 Then
+        If firstContentName = "ed1" And j <> -1 Then
             Ended = j
             Started = Html.IndexOf("<meta content=" + Chr(34), i, StringComparison.OrdinalIgnoreCase)
             Dim myString3 As String
             myString3 = Html.Substring(Started + 15, (Ended - (Started + 17)))
             txtDes.Text = myString3
-        ElseIf used = "ed2" And i <> -1 Then
+        ElseIf firstContentName = "ed2" And i <> -1 Then
             Ended = i
             Started = Html.IndexOf("<meta content=" + Chr(34), j, StringComparison.OrdinalIgnoreCase)
             myString2 = Html.Substring(Started + 15, (Ended - (Started + 17)))
