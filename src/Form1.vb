@@ -84,12 +84,12 @@ Public Class Form1
             Dim uri As New Uri("http://" + Trim(Me.Invoke(New Func(Of String)(Function() TxtUrl.Text))))
             Dim req As WebRequest = WebRequest.Create(uri)
             Dim result As WebResponse = req.GetResponse
-            sr = New StreamReader(result.GetResponseStream, System.Text.Encoding.UTF8)
-            Html = sr.ReadToEnd.ToString
+            sr = New StreamReader(result.GetResponseStream, Encoding.UTF8)
+            Html = sr.ReadToEnd
             sr.Close()
         Catch f As Exception When TypeOf f Is WebException Or TypeOf f Is UriFormatException
             ' An address that cannot be read, such as one with a space, is reported as a host that is not found.
-            If TypeOf f Is UriFormatException OrElse CType(f, WebException).Status.ToString = "NameResolutionFailure" Then
+            If TypeOf f Is UriFormatException OrElse CType(f, WebException).Status = WebExceptionStatus.NameResolutionFailure Then
                 Me.Invoke(New MethodInvoker(Sub()
                                                 Button1.Text = "Start"
                                                 Label2.Visible = False
@@ -194,8 +194,7 @@ Public Class Form1
         If txtDes.Text = "" Then txtDes.Text = "No Description Found On the Page!"
     End Sub
     Private Sub TxtUrl_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtUrl.KeyDown
-        ' 13 is the Enter key.
-        If e.KeyValue = 13 Then
+        If e.KeyValue = Keys.Enter Then
             StartOrStop()
         End If
     End Sub
