@@ -87,16 +87,16 @@ Public Class Form1
             sr = New StreamReader(result.GetResponseStream, Encoding.UTF8)
             Html = sr.ReadToEnd
             sr.Close()
-        Catch f As Exception When TypeOf f Is WebException Or TypeOf f Is UriFormatException
+        Catch ex As Exception When TypeOf ex Is WebException Or TypeOf ex Is UriFormatException
             ' An address that cannot be read, such as one with a space, is reported as a host that is not found.
-            If TypeOf f Is UriFormatException OrElse CType(f, WebException).Status = WebExceptionStatus.NameResolutionFailure Then
+            If TypeOf ex Is UriFormatException OrElse CType(ex, WebException).Status = WebExceptionStatus.NameResolutionFailure Then
                 Me.Invoke(New MethodInvoker(Sub()
                                                 Button1.Text = "Start"
                                                 Label2.Visible = False
                                                 PictureBox1.Visible = False
-                                                Dim xx As New FrmUrl("Invalid URL or Connection Failed")
-                                                xx.Location = New Point(Me.Left + 200, Me.Top + 200)
-                                                xx.ShowDialog()
+                                                Dim f As New FrmUrl("Invalid URL or Connection Failed")
+                                                f.Location = New Point(Me.Left + 200, Me.Top + 200)
+                                                f.ShowDialog()
                                             End Sub))
                 Th.Abort()
                 Exit Sub
