@@ -1,5 +1,5 @@
 ' Each test drives Form1 as a user does, against a page served on 127.0.0.1.
-Public Class JobTests
+Public Class Form1Tests
 
     ' Answers one request on a free 127.0.0.1 port with html, after delay ms, and returns the address without "http://".
     ' asked, when given, is set once the request has arrived.
